@@ -143,6 +143,48 @@ Public Class GameTests
         Assert.True(Form.Visible)
     End Sub
 
+    ' Starts the game as the README does, in a process of its own on the same X display.
+    Private Shared Function StartGame(folder As String) As Process
+        Dim program = Path.GetFullPath(Path.Combine(AppContext.BaseDirectory, "../../../../src/bin/Debug/net48/"))
+        Dim info As New ProcessStartInfo(program & "AlsaTor", """" & program & "AlsaTor.exe""") With {.WorkingDirectory = folder, .UseShellExecute = False}
+        info.EnvironmentVariables("MONO_IOMAP") = "all"
+        Return Process.Start(info)
+    End Function
+
+    ' Waits up to ten seconds for a window with this title and returns its id, or "" if none came.
+    Private Shared Function FindWindow(title As String) As String
+        Dim deadline = Now.AddSeconds(10)
+        Do
+            Dim search = Process.Start(New ProcessStartInfo("xdotool", "search --name ""^" & title & "$""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim found = search.StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).FirstOrDefault()
+            search.WaitForExit()
+            If found IsNot Nothing Or Now > deadline Then Return If(found, "")
+            Threading.Thread.Sleep(200)
+        Loop
+    End Function
+
+    <Fact>
+    Public Sub SecondCopy_SaysTheGameIsActiveAndEnds()
+        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        Dim first = StartGame(folder)
+        Dim second As Process = Nothing
+        Try
+            Assert.NotEqual("", FindWindow("Ralmeno's Yahtzee for Obvavik - v.1.0"))
+            second = StartGame(folder)
+
+            Dim message = FindWindow(MainTitle)
+            Assert.NotEqual("", message)
+            Process.Start("xdotool", "key --window " & message & " Return").WaitForExit()
+
+            Assert.True(second.WaitForExit(10000))
+            Assert.False(first.HasExited)
+        Finally
+            If second IsNot Nothing AndAlso Not second.HasExited Then second.Kill()
+            first.Kill()
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub NewGameOnePlayer_CutsLongNamesAndDefaultsEmptyOnes()
         NewOnePlayerGame("Alexandrina Longfellow")
