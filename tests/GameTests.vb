@@ -32,6 +32,8 @@ Public Class GameTests
     Public Sub Dispose() Implements IDisposable.Dispose
         Answerer.Stop()
         If Form IsNot Nothing Then Form.Dispose()
+        ' Lets Mono take the disposed window off the display, so no later test finds it there.
+        Application.DoEvents()
         File.Delete(HighScoreFile)
     End Sub
 
@@ -151,11 +153,11 @@ Public Class GameTests
         Return Process.Start(info)
     End Function
 
-    ' Waits up to ten seconds for a window with this title and returns its id, or "" if none came.
+    ' Waits up to ten seconds for a shown window with this title and returns its id, or "" if none came.
     Private Shared Function FindWindow(title As String) As String
         Dim deadline = Now.AddSeconds(10)
         Do
-            Dim search = Process.Start(New ProcessStartInfo("xdotool", "search --name ""^" & title & "$""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim search = Process.Start(New ProcessStartInfo("xdotool", "search --onlyvisible --name ""^" & title & "$""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
             Dim found = search.StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).FirstOrDefault()
             search.WaitForExit()
             If found IsNot Nothing Or Now > deadline Then Return If(found, "")
@@ -180,7 +182,7 @@ Public Class GameTests
             Assert.False(first.HasExited)
         Finally
             If second IsNot Nothing AndAlso Not second.HasExited Then second.Kill()
-            first.Kill()
+            If Not first.HasExited Then first.Kill()
             Directory.Delete(folder, True)
         End Try
     End Sub
