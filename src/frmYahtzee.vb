@@ -34,7 +34,7 @@ Partial Public Class frmYahtzee
         sbInitializeLabels(False, False)
         btnThrowDice.Enabled = False
         sbEnableDice(False)
-        ' The timer only starts while fewer than three throws have been made this session.
+        ' The timer only starts while fewer than three throws have been made this turn.
         If Throws < 3 Then
             tmrDice.Enabled = True
         End If
