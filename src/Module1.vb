@@ -88,9 +88,9 @@ Module Module1
     Public EncryptCode As Short = 1978
 
     '********************** C O N S T A N T S ********************
-    Public Const cMaxRolls = 10                             'Maximum number of rolls to win
+    Public Const cMaxRolls = 10                             'Number of rolls (timer ticks) in one throw
     Public Const cMaxThrows = 3                             'Maximum number of throws before skip
-    Public Const cMaxTotalTurns = 6                         'Maximum number of turns * Players to win
+    Public Const cMaxTotalTurns = 6                         'Number of turns each player plays in a game
     ''' <summary>
     ''' The face constants equal the face values, so the ones-to-sixes case can add cLabel once for
     ''' each matching die.

@@ -35,7 +35,7 @@ Partial Public Class frmYahtzee
         btnThrowDice.Enabled = False
         sbEnableDice(False)
         ' The timer only starts while fewer than three throws have been made this turn.
-        If Throws < 3 Then
+        If Throws < cMaxThrows Then
             tmrDice.Enabled = True
         End If
         Throws = Throws + 1
@@ -64,17 +64,17 @@ Partial Public Class frmYahtzee
         sbDrawDice()
 
         Rolls = Rolls + 1
-        If Rolls = 10 Then
+        If Rolls = cMaxRolls Then
             ' The click handler already raised Throws before the first tick ran. After the third
             ' throw the button and dice therefore stay disabled, and only a scoring category can
             ' be picked.
-            If Throws < 3 Then
+            If Throws < cMaxThrows Then
                 btnThrowDice.Enabled = True
                 sbEnableDice(True)
             End If
             ' Subtraction binds tighter than &, so this shows the throws left; after the first
             ' throw it reads "Throws: 2".
-            lblCurrentThrow.Text = "Throws: " & 3 - Throws
+            lblCurrentThrow.Text = "Throws: " & cMaxThrows - Throws
             ' Category labels are enabled only once the dice have settled, so a score cannot be
             ' picked from a half-finished roll.
             sbInitializeLabels(True, False)
@@ -107,11 +107,11 @@ Partial Public Class frmYahtzee
                 'check if Player is eligible for a 35 bonus
                 If Player(PlayerIndex).Bonus = -1 Then
                     Player(PlayerIndex).Bonus = fcCheckBonus()
-                    If Player(PlayerIndex).Bonus = 35 Then
+                    If Player(PlayerIndex).Bonus = cBonus Then
                         ' The bonus goes into ScoreSession only; Grp1Total and its label keep the
                         ' plain upper-section sum.
-                        Player(PlayerIndex).ScoreSession += 35
-                        lblBonusScore1.Text = 35
+                        Player(PlayerIndex).ScoreSession += cBonus
+                        lblBonusScore1.Text = cBonus
                         lblBonusScore1.BackColor = Color.LightGreen
                     End If
                 End If
@@ -122,9 +122,9 @@ Partial Public Class frmYahtzee
             ' twice.
             If Player(PlayerIndex).Yahtzee = 50 And Player(PlayerIndex).YahtzeeBonus = 0 Then
                 Player(PlayerIndex).YahtzeeBonus = fcCheckYahtzeeBonus()
-                If Player(PlayerIndex).YahtzeeBonus = 100 Then
-                    Player(PlayerIndex).ScoreSession += 100
-                    lblYahtzeeBonusScore2.Text = 100
+                If Player(PlayerIndex).YahtzeeBonus = cYahtzeeBonus Then
+                    Player(PlayerIndex).ScoreSession += cYahtzeeBonus
+                    lblYahtzeeBonusScore2.Text = cYahtzeeBonus
                     lblYahtzeeBonusScore2.BackColor = Color.LightGreen
                 End If
             End If
@@ -189,7 +189,7 @@ Partial Public Class frmYahtzee
                 ' And binds tighter than Or, so this reads (one player and six turns done) or (two
                 ' players and player two's six turns done). With two players the game ends only
                 ' after the second player finishes, when both have played six sessions.
-                If NumPlayers = 1 And TotalTurns(0) = 6 Or NumPlayers = 2 And TotalTurns(1) = 6 Then
+                If NumPlayers = 1 And TotalTurns(0) = cMaxTotalTurns Or NumPlayers = 2 And TotalTurns(1) = cMaxTotalTurns Then
                     ' Both branches reset the labels, so every category shows 0 and none stays
                     ' clickable before the next session.
                     Call sbInitializeLabels(False, True)
@@ -225,7 +225,7 @@ Partial Public Class frmYahtzee
         ' The throw button starts disabled in the designer, so throwing is only possible after a
         ' new game is set up here.
         btnThrowDice.Enabled = True
-        lblCurrentThrow.Text = "Throws: " & 3
+        lblCurrentThrow.Text = "Throws: " & cMaxThrows
 
 
     End Sub
@@ -292,8 +292,8 @@ Partial Public Class frmYahtzee
         ' turns plus one, never above 6. Two finished turns show "Current turn: 3", and six show
         ' 6.
         For i = 0 To 1
-            If TotalTurns(i) >= 6 Then
-                TotalTurns(i) = 6
+            If TotalTurns(i) >= cMaxTotalTurns Then
+                TotalTurns(i) = cMaxTotalTurns
                 FilterNextTurn(i) = TotalTurns(i)
             Else
                 FilterNextTurn(i) = TotalTurns(i) + 1
@@ -303,10 +303,10 @@ Partial Public Class frmYahtzee
         'update screen
         lblScorePlayer1.Text = Player(0).Name & vbCrLf & "Session score: " & Player(0).ScoreSession & vbCrLf & _
         "Total score: " & Player(0).ScoreTotal & vbCrLf & "Current turn: " & FilterNextTurn(0) & vbCrLf & "Total turns: " & _
-        TotalTurns(0) & " of " & 6
+        TotalTurns(0) & " of " & cMaxTotalTurns
         lblScorePlayer2.Text = Player(1).Name & vbCrLf & "Session score: " & Player(1).ScoreSession & vbCrLf & _
                "Total score: " & Player(1).ScoreTotal & vbCrLf & "Current turn: " & FilterNextTurn(1) & vbCrLf & "Total turns: " & _
-               TotalTurns(1) & " of " & 6
+               TotalTurns(1) & " of " & cMaxTotalTurns
 
     End Sub
 
@@ -357,7 +357,7 @@ Partial Public Class frmYahtzee
         Me.picDice3.Image = Dice0
         Me.picDice4.Image = Dice0
         Me.picDice5.Image = Dice0
-        lblCurrentThrow.Text = "Throws: " & 3
+        lblCurrentThrow.Text = "Throws: " & cMaxThrows
 
     End Sub
 
@@ -546,7 +546,7 @@ Partial Public Class frmYahtzee
         ' nothing. All thirteen categories follow this pattern, with fcCalculateScore codes 1 to 6
         ' for the faces and 7 to 13 for the lower section.
         If Player(PlayerIndex).Ones = -1 Then
-            Player(PlayerIndex).Ones = fcCalculateScore(1)
+            Player(PlayerIndex).Ones = fcCalculateScore(cOnes)
             lblOnesScore1.Text = Player(PlayerIndex).Ones
             lblOnesScore1.BackColor = Color.LightGreen
             ' Group 1 adds to the upper total and may trigger the 35 bonus; the lower categories
@@ -558,7 +558,7 @@ Partial Public Class frmYahtzee
     Private Sub lblOnesScore1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblOnesScore1.MouseMove
         If Player(PlayerIndex).Ones = -1 Then
             ' Shows a preview of the score for the current dice without storing it.
-            lblOnesScore1.Text = fcCalculateScore(1)
+            lblOnesScore1.Text = fcCalculateScore(cOnes)
             lblOnesScore1.BackColor = Color.LightGreen
             lblOnesScore1.Cursor = Cursors.Hand
         Else
@@ -577,7 +577,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblTwosScore1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblTwosScore1.Click
         If Player(PlayerIndex).Twos = -1 Then
-            Player(PlayerIndex).Twos = fcCalculateScore(2)
+            Player(PlayerIndex).Twos = fcCalculateScore(cTwos)
             lblTwosScore1.Text = Player(PlayerIndex).Twos
             lblTwosScore1.BackColor = Color.LightGreen
             Call sbUpdateScore(1, Player(PlayerIndex).Twos)
@@ -586,7 +586,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblTwosScore1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblTwosScore1.MouseMove
         If Player(PlayerIndex).Twos = -1 Then
-            lblTwosScore1.Text = fcCalculateScore(2)
+            lblTwosScore1.Text = fcCalculateScore(cTwos)
             lblTwosScore1.BackColor = Color.LightGreen
             lblTwosScore1.Cursor = Cursors.Hand
         Else
@@ -603,7 +603,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblThreesScore1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblThreesScore1.Click
         If Player(PlayerIndex).Threes = -1 Then
-            Player(PlayerIndex).Threes = fcCalculateScore(3)
+            Player(PlayerIndex).Threes = fcCalculateScore(cThrees)
             lblThreesScore1.Text = Player(PlayerIndex).Threes
             lblThreesScore1.BackColor = Color.LightGreen
             Call sbUpdateScore(1, Player(PlayerIndex).Threes)
@@ -612,7 +612,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblThreesScore1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblThreesScore1.MouseMove
         If Player(PlayerIndex).Threes = -1 Then
-            lblThreesScore1.Text = fcCalculateScore(3)
+            lblThreesScore1.Text = fcCalculateScore(cThrees)
             lblThreesScore1.BackColor = Color.LightGreen
             lblThreesScore1.Cursor = Cursors.Hand
         Else
@@ -629,7 +629,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblFoursScore1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblFoursScore1.Click
         If Player(PlayerIndex).Fours = -1 Then
-            Player(PlayerIndex).Fours = fcCalculateScore(4)
+            Player(PlayerIndex).Fours = fcCalculateScore(cFours)
             lblFoursScore1.Text = Player(PlayerIndex).Fours
             lblFoursScore1.BackColor = Color.LightGreen
             Call sbUpdateScore(1, Player(PlayerIndex).Fours)
@@ -638,7 +638,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblFoursScore1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblFoursScore1.MouseMove
         If Player(PlayerIndex).Fours = -1 Then
-            lblFoursScore1.Text = fcCalculateScore(4)
+            lblFoursScore1.Text = fcCalculateScore(cFours)
             lblFoursScore1.BackColor = Color.LightGreen
             lblFoursScore1.Cursor = Cursors.Hand
         Else
@@ -655,7 +655,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblFivesScore1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblFivesScore1.Click
         If Player(PlayerIndex).Fives = -1 Then
-            Player(PlayerIndex).Fives = fcCalculateScore(5)
+            Player(PlayerIndex).Fives = fcCalculateScore(cFives)
             lblFivesScore1.Text = Player(PlayerIndex).Fives
             lblFivesScore1.BackColor = Color.LightGreen
             Call sbUpdateScore(1, Player(PlayerIndex).Fives)
@@ -664,7 +664,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblFivesScore1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblFivesScore1.MouseMove
         If Player(PlayerIndex).Fives = -1 Then
-            lblFivesScore1.Text = fcCalculateScore(5)
+            lblFivesScore1.Text = fcCalculateScore(cFives)
             lblFivesScore1.BackColor = Color.LightGreen
             lblFivesScore1.Cursor = Cursors.Hand
         Else
@@ -681,7 +681,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblSixesScore1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblSixesScore1.Click
         If Player(PlayerIndex).Sixes = -1 Then
-            Player(PlayerIndex).Sixes = fcCalculateScore(6)
+            Player(PlayerIndex).Sixes = fcCalculateScore(cSixes)
             lblSixesScore1.Text = Player(PlayerIndex).Sixes
             lblSixesScore1.BackColor = Color.LightGreen
             Call sbUpdateScore(1, Player(PlayerIndex).Sixes)
@@ -690,7 +690,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblSixesScore1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblSixesScore1.MouseMove
         If Player(PlayerIndex).Sixes = -1 Then
-            lblSixesScore1.Text = fcCalculateScore(6)
+            lblSixesScore1.Text = fcCalculateScore(cSixes)
             lblSixesScore1.BackColor = Color.LightGreen
             lblSixesScore1.Cursor = Cursors.Hand
         Else
@@ -707,7 +707,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblKind3Score2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblKind3Score2.Click
         If Player(PlayerIndex).Kind3 = -1 Then
-            Player(PlayerIndex).Kind3 = fcCalculateScore(7)
+            Player(PlayerIndex).Kind3 = fcCalculateScore(cKind3)
             lblKind3Score2.Text = Player(PlayerIndex).Kind3
             lblKind3Score2.BackColor = Color.LightGreen
             Call sbUpdateScore(2, Player(PlayerIndex).Kind3)
@@ -716,7 +716,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblKind3Score2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblKind3Score2.MouseMove
         If Player(PlayerIndex).Kind3 = -1 Then
-            lblKind3Score2.Text = fcCalculateScore(7)
+            lblKind3Score2.Text = fcCalculateScore(cKind3)
             lblKind3Score2.BackColor = Color.LightGreen
             lblKind3Score2.Cursor = Cursors.Hand
         Else
@@ -733,7 +733,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblKind4Score2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblKind4Score2.Click
         If Player(PlayerIndex).Kind4 = -1 Then
-            Player(PlayerIndex).Kind4 = fcCalculateScore(8)
+            Player(PlayerIndex).Kind4 = fcCalculateScore(cKind4)
             lblKind4Score2.Text = Player(PlayerIndex).Kind4
             lblKind4Score2.BackColor = Color.LightGreen
             Call sbUpdateScore(2, Player(PlayerIndex).Kind4)
@@ -742,7 +742,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblKind4Score2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblKind4Score2.MouseMove
         If Player(PlayerIndex).Kind4 = -1 Then
-            lblKind4Score2.Text = fcCalculateScore(8)
+            lblKind4Score2.Text = fcCalculateScore(cKind4)
             lblKind4Score2.BackColor = Color.LightGreen
             lblKind4Score2.Cursor = Cursors.Hand
         Else
@@ -759,7 +759,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblFullhouseScore2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblFullhouseScore2.Click
         If Player(PlayerIndex).Fullhouse = -1 Then
-            Player(PlayerIndex).Fullhouse = fcCalculateScore(9)
+            Player(PlayerIndex).Fullhouse = fcCalculateScore(cFullhouse)
             lblFullhouseScore2.Text = Player(PlayerIndex).Fullhouse
             lblFullhouseScore2.BackColor = Color.LightGreen
             Call sbUpdateScore(2, Player(PlayerIndex).Fullhouse)
@@ -768,7 +768,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblFullhouseScore2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblFullhouseScore2.MouseMove
         If Player(PlayerIndex).Fullhouse = -1 Then
-            lblFullhouseScore2.Text = fcCalculateScore(9)
+            lblFullhouseScore2.Text = fcCalculateScore(cFullhouse)
             lblFullhouseScore2.BackColor = Color.LightGreen
             lblFullhouseScore2.Cursor = Cursors.Hand
         Else
@@ -785,7 +785,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblSmallstraightScore2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblSmallstraightScore2.Click
         If Player(PlayerIndex).Smallstraight = -1 Then
-            Player(PlayerIndex).Smallstraight = fcCalculateScore(10)
+            Player(PlayerIndex).Smallstraight = fcCalculateScore(cSmallstraight)
             lblSmallstraightScore2.Text = Player(PlayerIndex).Smallstraight
             lblSmallstraightScore2.BackColor = Color.LightGreen
             Call sbUpdateScore(2, Player(PlayerIndex).Smallstraight)
@@ -794,7 +794,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblSmallstraightScore2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblSmallstraightScore2.MouseMove
         If Player(PlayerIndex).Smallstraight = -1 Then
-            lblSmallstraightScore2.Text = fcCalculateScore(10)
+            lblSmallstraightScore2.Text = fcCalculateScore(cSmallstraight)
             lblSmallstraightScore2.BackColor = Color.LightGreen
             lblSmallstraightScore2.Cursor = Cursors.Hand
         Else
@@ -811,7 +811,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblLargestraightScore2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblLargestraightScore2.Click
         If Player(PlayerIndex).Largestraight = -1 Then
-            Player(PlayerIndex).Largestraight = fcCalculateScore(11)
+            Player(PlayerIndex).Largestraight = fcCalculateScore(cLargestraight)
             lblLargestraightScore2.Text = Player(PlayerIndex).Largestraight
             lblLargestraightScore2.BackColor = Color.LightGreen
             Call sbUpdateScore(2, Player(PlayerIndex).Largestraight)
@@ -820,7 +820,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblLargestraightScore2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblLargestraightScore2.MouseMove
         If Player(PlayerIndex).Largestraight = -1 Then
-            lblLargestraightScore2.Text = fcCalculateScore(11)
+            lblLargestraightScore2.Text = fcCalculateScore(cLargestraight)
             lblLargestraightScore2.BackColor = Color.LightGreen
             lblLargestraightScore2.Cursor = Cursors.Hand
         Else
@@ -837,7 +837,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblYahtzeeScore2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblYahtzeeScore2.Click
         If Player(PlayerIndex).Yahtzee = -1 Then
-            Player(PlayerIndex).Yahtzee = fcCalculateScore(12)
+            Player(PlayerIndex).Yahtzee = fcCalculateScore(cYahtzee)
             lblYahtzeeScore2.Text = Player(PlayerIndex).Yahtzee
             lblYahtzeeScore2.BackColor = Color.LightGreen
             Call sbUpdateScore(2, Player(PlayerIndex).Yahtzee)
@@ -846,7 +846,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblYahtzeeScore2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblYahtzeeScore2.MouseMove
         If Player(PlayerIndex).Yahtzee = -1 Then
-            lblYahtzeeScore2.Text = fcCalculateScore(12)
+            lblYahtzeeScore2.Text = fcCalculateScore(cYahtzee)
             lblYahtzeeScore2.BackColor = Color.LightGreen
             lblYahtzeeScore2.Cursor = Cursors.Hand
         Else
@@ -863,7 +863,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblChanceScore2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblChanceScore2.Click
         If Player(PlayerIndex).Chance = -1 Then
-            Player(PlayerIndex).Chance = fcCalculateScore(13)
+            Player(PlayerIndex).Chance = fcCalculateScore(cChance)
             lblChanceScore2.Text = Player(PlayerIndex).Chance
             lblChanceScore2.BackColor = Color.LightGreen
             Call sbUpdateScore(2, Player(PlayerIndex).Chance)
@@ -872,7 +872,7 @@ Partial Public Class frmYahtzee
 
     Private Sub lblChanceScore2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblChanceScore2.MouseMove
         If Player(PlayerIndex).Chance = -1 Then
-            lblChanceScore2.Text = fcCalculateScore(13)
+            lblChanceScore2.Text = fcCalculateScore(cChance)
             lblChanceScore2.BackColor = Color.LightGreen
             lblChanceScore2.Cursor = Cursors.Hand
         Else
