@@ -90,7 +90,7 @@ Partial Public Class frmYahtzee
     ''' </summary>
     Private Sub sbUpdateScore(ByVal Groupnr As Short, ByVal Amount As Short)
 
-        Dim intNextPlayer As Short
+        Dim intFinishedPlayer As Short
         Dim LastTurnScore As Short
         Dim ResultMessage As String
         Dim ResultTitle As String
@@ -158,10 +158,9 @@ Partial Public Class frmYahtzee
                     'store LastTurnScore for high score calculation
                     LastTurnScore = Player(PlayerIndex).ScoreSession
                 Else
-                    ' intNextPlayer keeps the index of the player whose session just ended.
                     ' PlayerIndex is switched on the next lines, but the message and totals must
-                    ' use the finished player.
-                    intNextPlayer = PlayerIndex
+                    ' use the player whose session just ended.
+                    intFinishedPlayer = PlayerIndex
                     'Switch players
                     If PlayerIndex = 0 Then
                         PlayerIndex = 1
@@ -172,15 +171,15 @@ Partial Public Class frmYahtzee
                         PlayerIndex = 0
                         TotalTurns(1) += 1
                     End If
-                    ResultMessage = Player(intNextPlayer).Name & "," & vbCrLf
-                    ResultMessage = ResultMessage & "Your session score is: " & Player(intNextPlayer).ScoreSession & "."
+                    ResultMessage = Player(intFinishedPlayer).Name & "," & vbCrLf
+                    ResultMessage = ResultMessage & "Your session score is: " & Player(intFinishedPlayer).ScoreSession & "."
                     ResultMessage += vbCrLf & vbCrLf
                     ResultMessage = ResultMessage & "Next player is " & Player(PlayerIndex).Name & "."
                     ResultTitle = "Next Turn - Switch Players"
                     'Add session score to total score
-                    Player(intNextPlayer).ScoreTotal += Player(intNextPlayer).ScoreSession
+                    Player(intFinishedPlayer).ScoreTotal += Player(intFinishedPlayer).ScoreSession
                     'store LastTurnScore for high score calculation
-                    LastTurnScore = Player(intNextPlayer).ScoreSession
+                    LastTurnScore = Player(intFinishedPlayer).ScoreSession
                 End If
                 'Update screen values
                 Call sbShowScores()
