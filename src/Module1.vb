@@ -174,7 +174,6 @@ Module Module1
         Dim IntArray(4), IntDice(4) As Short
         Dim IntIndex, IntDupCount As Short
         Dim ValidStr(3) As String
-        Dim StrPos As Short
 
         CalcScore = 0
         SumDice = False
@@ -237,16 +236,15 @@ Module Module1
                     ' Builds a string of the distinct values in sorted order. For example,
                     ' 1,3,4,5,6 gives "13456", which contains "3456".
                     If IntArray(IntIndex) <> IntArray(IntIndex + 1) Then
-                        ValidStr(0) = ValidStr(0) & CStr(IntArray(IntIndex))
+                        ValidStr(0) = ValidStr(0) & IntArray(IntIndex)
                     End If
                 Next
-                ValidStr(0) = ValidStr(0) & CStr(IntArray(4))
+                ValidStr(0) = ValidStr(0) & IntArray(4)
                 ValidStr(1) = "1234"
                 ValidStr(2) = "2345"
                 ValidStr(3) = "3456"
                 For IntIndex = 1 To 3
-                    StrPos = InStr(ValidStr(0), ValidStr(IntIndex))
-                    If StrPos > 0 Then
+                    If InStr(ValidStr(0), ValidStr(IntIndex)) > 0 Then
                         CalcScore = 30
                         Success = True
                         Exit For
@@ -401,7 +399,7 @@ Module Module1
                             ' Each stored number is one character code XORed with EncryptCode.
                             Input(HighScoreF, IntScore)
                             BufferCh = Chr(IntScore Xor EncryptCode)
-                            BufferStr &= CStr(BufferCh)
+                            BufferStr &= BufferCh
                             ' The first line feed ends the score line and the second ends the name
                             ' line. The same buffer is reused for both.
                             If BufferCh = ControlChars.Lf And Not success Then
@@ -452,7 +450,7 @@ Module Module1
                         BufferCh = CChar(BufferStr.Substring(IntSub1, 1))
                         ' Writes one XORed character code per Print, so reading back needs one
                         ' Input per character.
-                        Print(HighScoreF, CInt(Asc(BufferCh)) Xor EncryptCode)
+                        Print(HighScoreF, Asc(BufferCh) Xor EncryptCode)
                     Next
                 Next
             Catch
@@ -469,14 +467,14 @@ Module Module1
 
         If NumPlayers = 1 Then
             StrText = Player(0).Name + "," + vbCrLf
-            StrText &= "Your session score is: " & CStr(SessionScore) & "."
+            StrText &= "Your session score is: " & SessionScore & "."
             StrText &= vbCrLf & vbCrLf
             StrText &= "The game has ended!" & vbCrLf
             StrText &= "Well done, " & Player(0).Name & "!"
         Else
             ' In two-player mode the session score is shown addressed to Player(1).
             StrText = Player(1).Name & "," & vbCrLf
-            StrText &= "Your session score is: " & CStr(SessionScore) & "."
+            StrText &= "Your session score is: " & SessionScore & "."
             StrText &= vbCrLf & vbCrLf
             StrText &= "The game has ended!" & vbCrLf
             ' A tie in ScoreTotal goes to Player(1).
